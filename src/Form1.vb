@@ -149,7 +149,7 @@ Public Class Form1
                 flag_read_clipbord = True
             Else
                 tmp_str = ""
-                tmp_str = argv(1).ToUpper
+                tmp_str = argv(1)
                 If IO.Directory.Exists(tmp_str) Then
                     TextBox2.Text = tmp_str
                     ApplicationAutoReadList = True
@@ -1125,6 +1125,7 @@ Public Class Form1
         Me.Refresh()
         If ApplicationAutoReadList = True Then
             ApplicationAutoReadList = False
+            Button6.PerformClick()
         End If
     End Sub
 
