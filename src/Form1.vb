@@ -224,8 +224,9 @@ Public Class Form1
 
     ''' <summary>
     ''' Turns the rotation choice and the two flip boxes into one RotateFlipType, so the picture is
-    ''' changed by a single RotateFlip call. Flipping both axes equals a 180° turn, so "both flips"
-    ''' becomes a rotation 180° further on: at 90° it gives Rotate270FlipNone.
+    ''' changed by a single RotateFlip call (two for a flip alone, see below). Flipping both axes
+    ''' equals a 180° turn, so "both flips" becomes a rotation 180° further on: at 90° it gives
+    ''' Rotate270FlipNone.
     ''' </summary>
     Sub trans_image(ByRef bmp As Bitmap)
         Dim rotate_val As Integer = get_rotate_value()
@@ -281,6 +282,13 @@ Public Class Form1
             Case Else
 
         End Select
+
+        ' libgdiplus (Mono) ignores a flip without a turn on a bitmap that has been drawn into, as
+        ' New Bitmap(image) is. A quarter turn first, then three more with the flip, gives the same.
+        If trans_type = RotateFlipType.RotateNoneFlipX Or trans_type = RotateFlipType.RotateNoneFlipY Then
+            bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
+            trans_type = If(trans_type = RotateFlipType.RotateNoneFlipX, RotateFlipType.Rotate270FlipX, RotateFlipType.Rotate270FlipY)
+        End If
 
         ' 指定されたRotateFlipTypeに応じて画像を回転・反転する
         bmp.RotateFlip(trans_type)
@@ -1143,7 +1151,8 @@ Public Class Form1
         Try
             System.Diagnostics.Process.Start(folder_name)
         Catch ex As Exception
-
+            ' Mono cannot shell-execute a folder; the desktop's opener (xdg-utils) takes it there.
+            System.Diagnostics.Process.Start("xdg-open", folder_name)
         End Try
     End Sub
 
