@@ -18,10 +18,7 @@ Public Class JobTests
 
     ' A one-colour picture with a black top-left pixel.
     Private Sub Save(ByVal name As String, ByVal w As Integer, ByVal h As Integer, ByVal c As Color, ByVal fmt As ImageFormat)
-        Using bmp As New Bitmap(w, h)
-            Using g As Graphics = Graphics.FromImage(bmp)
-                g.Clear(c)
-            End Using
+        Using bmp As Bitmap = RuleTests.Solid(w, h, c)
             bmp.SetPixel(0, 0, Color.Black)
             bmp.Save(Path.Combine(dir, name), fmt)
         End Using

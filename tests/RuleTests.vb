@@ -8,7 +8,7 @@ Public Class RuleTests
         frm.Dispose()
     End Sub
 
-    Private Shared Function Solid(ByVal w As Integer, ByVal h As Integer, ByVal c As Color) As Bitmap
+    Friend Shared Function Solid(ByVal w As Integer, ByVal h As Integer, ByVal c As Color) As Bitmap
         Dim bmp As New Bitmap(w, h)
         Using g As Graphics = Graphics.FromImage(bmp)
             g.Clear(c)
