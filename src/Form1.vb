@@ -517,12 +517,20 @@ Public Class Form1
         Dim tmp_ext() As String
         Dim ret_list As Collections.Generic.List(Of String)
         Dim fname As String
+        Dim fnames() As String
 
         tmp_ext = Split(img_type, "|")
 
         ret_list = New Collections.Generic.List(Of String)
 
-        For Each fname In System.IO.Directory.GetFiles(path, img_ext)
+        ' A folder that cannot be read adds no files.
+        Try
+            fnames = System.IO.Directory.GetFiles(path, img_ext)
+        Catch ex As UnauthorizedAccessException
+            Return ret_list
+        End Try
+
+        For Each fname In fnames
             If is_valid_img(fname, tmp_ext) Then
                 ret_list.Add(fname)
             End If
@@ -1061,6 +1069,9 @@ Public Class Form1
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' With save_bmp cleared, saving and zooming do nothing until the next frame is loaded.
+        If save_bmp IsNot Nothing Then
+            save_bmp.Dispose()
+        End If
         save_bmp = Nothing
 
         FormInstance.PictureBox1.Image = Nothing

@@ -62,6 +62,7 @@ Module Module1
         Dim bmp2 As New Bitmap(p_width, p_height, PixelFormat.Format24bppRgb)
         Dim g As Graphics = Graphics.FromImage(bmp2)
         g.DrawImage(bmp, (p_width - sp1.Width) \ 2, (p_height - sp1.Height) \ 2, sp1.Width, sp1.Height)
+        g.Dispose()
         pic.Image = bmp2
         bmp2 = Nothing
 

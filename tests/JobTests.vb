@@ -66,6 +66,8 @@ Public Class JobTests
 
     <Fact>
     Public Sub BuildListShowsFirstImage()
+        ' A subfolder that cannot be read, even by root, adds no files.
+        Process.Start("ln", "-s /proc/1/map_files """ & Path.Combine(dir, "locked") & """").WaitForExit()
         Open()
         Assert.Equal({"a.jpg", "b.png", "c.bmp", "d.gif"}, frm.slide_fname.ConvertAll(Function(f) Path.GetFileName(f)))
         Assert.Equal(3, frm.TrackBar1.Maximum)
