@@ -965,7 +965,7 @@ Public Class Form1
         disp_image()
     End Sub
 
-    Private Sub Reverse_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged, RadioButton2.CheckedChanged, RadioButton3.CheckedChanged, RadioButton4.CheckedChanged, CheckBox5.CheckedChanged, CheckBox6.CheckedChanged
+    Private Sub RotateFlip_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged, RadioButton2.CheckedChanged, RadioButton3.CheckedChanged, RadioButton4.CheckedChanged, CheckBox5.CheckedChanged, CheckBox6.CheckedChanged
         ' During playback the next tick redraws with the new setting anyway. Switching radio
         ' buttons fires twice, once for each button, so the file is reloaded twice.
         If Timer1.Enabled = False Then
@@ -1112,7 +1112,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_25.Click, ToolStripMenuItem_50.Click, ToolStripMenuItem_75.Click, ToolStripMenuItem_100.Click, ToolStripMenuItem_150.Click, ToolStripMenuItem_200.Click
+    Private Sub Zoom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_25.Click, ToolStripMenuItem_50.Click, ToolStripMenuItem_75.Click, ToolStripMenuItem_100.Click, ToolStripMenuItem_150.Click, ToolStripMenuItem_200.Click
         Dim ptr_clicked As ToolStripMenuItem
         Dim item_val As Integer
         Dim item_str As String

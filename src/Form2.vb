@@ -43,7 +43,7 @@ Public Class Form2
         End If
     End Sub
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Form2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' These keys only leave full screen, never enter it.
         If e.KeyCode = Keys.Escape Or e.KeyCode = Keys.F11 Then
             If p_form.full_mode Then
