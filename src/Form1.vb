@@ -143,15 +143,11 @@ Public Class Form1
         ' argv(0) is the program path. The first argument is either the keyword, compared
         ' case-insensitively, or a folder path.
         If argv.Length > 1 Then
-            Dim tmp_str As String
-
             If argv(1).ToUpper = "WEBCAMERASNAP" Then
                 flag_read_clipbord = True
             Else
-                tmp_str = ""
-                tmp_str = argv(1)
-                If IO.Directory.Exists(tmp_str) Then
-                    TextBox2.Text = tmp_str
+                If IO.Directory.Exists(argv(1)) Then
+                    TextBox2.Text = argv(1)
                     ApplicationAutoReadList = True
                 End If
             End If
@@ -161,7 +157,6 @@ Public Class Form1
         ' here; building the list checks that it exists.
         If flag_read_clipbord Then
             Dim clip_str As String
-            clip_str = ""
             clip_str = Clipboard.GetText
             If clip_str <> "" Then
                 TextBox2.Text = clip_str
@@ -757,10 +752,7 @@ Public Class Form1
             End If
         Else
             If save_bmp IsNot Nothing Then
-                If save_bmp IsNot Nothing Then
-                    data_object.SetData(DataFormats.Bitmap, save_bmp)
-                End If
-
+                data_object.SetData(DataFormats.Bitmap, save_bmp)
             End If
         End If
         ' True keeps the data on the clipboard after the application exits.
@@ -783,8 +775,6 @@ Public Class Form1
     End Sub
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        Dim output As String
-
         Dim folder_dialog As New FolderBrowserDialog()
 
         folder_dialog.Description = "フォルダを指定してください。"
@@ -794,9 +784,7 @@ Public Class Form1
 
         If folder_dialog.ShowDialog(Me) = DialogResult.OK Then
 
-            output = folder_dialog.SelectedPath
-
-            TextBox2.Text = output
+            TextBox2.Text = folder_dialog.SelectedPath
         End If
     End Sub
 
@@ -841,7 +829,6 @@ Public Class Form1
     ''' instead of stopping.
     ''' </summary>
     Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox3.CheckedChanged, CheckBox7.CheckedChanged
-        Dim ptrChk As CheckBox
         Dim chkPlay As CheckBox
 
         If slide_fname Is Nothing Then
@@ -849,9 +836,7 @@ Public Class Form1
             Return
         End If
 
-        ptrChk = sender
-
-        chkPlay = ptrChk
+        chkPlay = sender
 
         If chkPlay.Checked Then
             enable_pause()
@@ -1092,12 +1077,9 @@ Public Class Form1
     Public Sub resize_picture_box(ByVal pic As PictureBox, ByVal ratio As Integer, ByVal bmp As Bitmap)
         Dim dw As Integer
         Dim dh As Integer
-        Dim img_size As Size
         Dim resize_size As Size
         Dim client_size As Size
 
-        img_size = bmp.Size
-        resize_size = New Size(img_size.Width, bmp.Size.Height)
         resize_size = New Size(bmp.Size.Width * ratio / 100, bmp.Size.Height * ratio / 100)
 
         client_size = pic.ClientSize
@@ -1117,7 +1099,6 @@ Public Class Form1
         Dim item_val As Integer
         Dim item_str As String
         Dim ret() As String
-        Dim ratio As Integer
 
         If save_bmp Is Nothing Then
             Exit Sub
@@ -1133,9 +1114,7 @@ Public Class Form1
             item_val = CInt(ret(1))
         End If
 
-        ratio = item_val
-
-        resize_picture_box(FormInstance.PictureBox1, ratio, save_bmp)
+        resize_picture_box(FormInstance.PictureBox1, item_val, save_bmp)
 
         draw_image(FormInstance.PictureBox1, save_bmp)
     End Sub

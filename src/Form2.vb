@@ -11,9 +11,6 @@ Public Class Form2
 
     Public Sub expand_form()
 
-        Dim displayed As Screen = Screen.FromControl(Me)
-        Dim str As String = displayed.DeviceName
-
         ' True means full screen, so this branch restores the sizable window.
         If p_form.full_mode Then
             Me.FormBorderStyle = FormBorderStyle.Sizable

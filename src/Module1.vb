@@ -32,7 +32,6 @@ Module Module1
     Public Sub draw_image(ByVal pic As PictureBox, ByVal bmp As Bitmap)
         Dim p_width As Integer
         Dim p_height As Integer
-        Dim img_path As String = ""
 
         p_width = pic.ClientSize.Width
         p_height = pic.ClientSize.Height
@@ -64,7 +63,6 @@ Module Module1
         g.DrawImage(bmp, (p_width - sp1.Width) \ 2, (p_height - sp1.Height) \ 2, sp1.Width, sp1.Height)
         g.Dispose()
         pic.Image = bmp2
-        bmp2 = Nothing
 
     End Sub
 
