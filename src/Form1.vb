@@ -107,7 +107,7 @@ Public Class Form1
     ''' month, day, hour, minute and second, then the extension. Two saves in the same second get
     ''' the same name.
     ''' </summary>
-    Public Function getfname(Optional ByVal extention As String = "bmp") As String
+    Public Function getfname(Optional ByVal extention As String = CONST_DEFAULT_IMG_FORMAT) As String
         Dim check_time As Date
         Dim ret As String = ""
 
@@ -988,7 +988,7 @@ Public Class Form1
             Exit Sub
         End If
 
-        Me.SaveFileDialog1.FileName = getfname("bmp")
+        Me.SaveFileDialog1.FileName = getfname(CONST_DEFAULT_IMG_FORMAT)
 
         If Me.SaveFileDialog1.ShowDialog <> System.Windows.Forms.DialogResult.OK Then
             Exit Sub
